@@ -1,0 +1,47 @@
+Imports System.IO
+Imports Resx = Blade_Runner_NGI.My.Resources.Resources
+Imports Blade_Runner_NGI.My
+
+Public Class InstallTests
+
+    ''' <summary>Starts the program, picks a language and a target, waits for the disc and clicks Start.</summary>
+    Private Function StartInstall(ByVal folder As String, ByVal language As String) As GUI
+        Dim gui = Ui.Start()
+        gui.cbxLanguage.SelectedItem = language
+        gui.txtZiel.Text = folder
+        Ui.Pump(Function() gui.CDgefunden AndAlso gui.Quellverzeichnis = Drives.Disc)
+        gui.btnStart.PerformClick()
+        Return gui
+    End Function
+
+    <Fact>
+    Public Sub InstallCopiesTheDiscsAndPatchesTheGame()
+        Drives.LayDisc()
+        Dim folder = Drives.NewTarget()
+        File.WriteAllText(folder & "/VQA1.VQA", "already there")
+        Ui.Run(Sub()
+                   Dim gui = StartInstall(folder, "Spanish")
+                   Ui.Pump(Function() Ui.Saw("Finished!") AndAlso Not gui.Wizard.IsBusy)
+                   Assert.True(Ui.Saw("On www.oldgames-setup.example you can search for a file called 'HDFRAMES.DAT'."))
+                   Assert.Equal("Finished!", gui.lblStatus.Text)
+                   Assert.Equal("Finished!", gui.lblWelcome.Text)
+                   Assert.Equal(gui.reqSpeicher, gui.ProgressBar1.Value)
+                   Assert.True(gui.HasFinished)
+                   Assert.Equal(Resx.BLADE_SPA, File.ReadAllBytes(folder & "/BLADE.INI"))
+                   Assert.Equal(Resx.BLADEEXE, File.ReadAllBytes(folder & "/BLADE.EXE"))
+               End Sub)
+        Assert.Equal("already there", File.ReadAllText(folder & "/VQA1.VQA"))
+        For Each file In {"2.TLK", "3.TLK", "OUTTAKE4.MIX"}
+            Assert.Equal(New Date(1997, 6, 1, 12, 0, 0), IO.File.GetLastWriteTime(folder & "/" & file))
+        Next
+        Assert.Equal("disc BASE/CDFRAMES.DAT", File.ReadAllText(folder & "/HDFRAMES.DAT"))
+        Assert.False(File.Exists(folder & "/CDFRAMES.DAT"))
+        Assert.Equal(New Date(2011, 11, 1, 9, 20, 50), File.GetLastWriteTime(folder & "/BLADE.EXE"))
+        Assert.Equal(New Date(2011, 11, 8, 12, 25, 24), File.GetLastWriteTime(folder & "/BLADE.ICO"))
+        For Each file In {"replaying.sdb", "Patch.bat", "aqrit.cfg", "DDraw.dll"}
+            Assert.True(IO.File.Exists(folder & "/" & file), file)
+        Next
+        Assert.False(File.Exists(folder & "/dgVoodoo.conf"))
+    End Sub
+
+End Class

@@ -1,0 +1,115 @@
+Imports System.Reflection
+Imports System.Threading
+Imports Blade_Runner_NGI.My
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs a test's steps on a thread of its own, which is the program's UI thread for that test and
+''' has its own default forms, and answers the message boxes that the steps raise.
+''' </summary>
+Friend Module Ui
+
+    Private ReadOnly Answers As New Dictionary(Of String, String)
+    Public ReadOnly Shown As New List(Of String)
+
+    Private ReadOnly Work As New Concurrent.BlockingCollection(Of Action)
+    Private UiThread As Thread
+
+    ''' <summary>
+    ''' Runs body on the one UI thread that every test shares (Mono posts a BackgroundWorker's
+    ''' completion to the first thread that made a form), then closes the forms it left open.
+    ''' </summary>
+    Sub Run(ByVal body As Action)
+        If UiThread Is Nothing Then
+            UiThread = New Thread(Sub()
+                                      For Each item In Work.GetConsumingEnumerable()
+                                          item()
+                                      Next
+                                  End Sub) With {.IsBackground = True}
+            UiThread.SetApartmentState(ApartmentState.STA)
+            UiThread.Start()
+        End If
+        SyncLock Shown
+            Shown.Clear()
+            Answers.Clear()
+        End SyncLock
+        Dim failure As Exception = Nothing
+        Using finished As New ManualResetEventSlim(), watcher As New Timer(AddressOf Answer, Nothing, 100, 100)
+            Work.Add(Sub()
+                         Try
+                             body()
+                         Catch ex As Exception
+                             failure = ex
+                         Finally
+                             MyProject.Computer.Audio.Stop()
+                             For Each form In Application.OpenForms.Cast(Of Form).ToList()
+                                 If Not form.InvokeRequired Then form.Dispose()
+                             Next
+                             finished.Set()
+                         End Try
+                     End Sub)
+            finished.Wait()
+        End Using
+        If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
+    End Sub
+
+    ''' <summary>The button (OK, Cancel, Yes, No) to click in a message box whose text starts with start; OK by default.</summary>
+    Sub Reply(ByVal start As String, ByVal button As String)
+        SyncLock Shown
+            Answers(start) = button
+        End SyncLock
+    End Sub
+
+    Function Saw(ByVal start As String) As Boolean
+        SyncLock Shown
+            Return Shown.Any(Function(text) text.StartsWith(start))
+        End SyncLock
+    End Function
+
+    Private Sub Answer(ByVal state As Object)
+        If Not Monitor.TryEnter(Answers) Then Return
+        Try
+            For Each form In Application.OpenForms.Cast(Of Form).ToList()
+                If form.GetType().Name <> "MessageBoxForm" OrElse Not form.Visible OrElse form.Tag IsNot Nothing Then Continue For
+                form.Tag = "answered"
+                Dim text = CStr(form.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form))
+                Dim button = "OK"
+                SyncLock Shown
+                    Shown.Add(text)
+                    For Each pair In Answers
+                        If text.StartsWith(pair.Key) Then button = pair.Value
+                    Next
+                End SyncLock
+                form.BeginInvoke(Sub() form.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = button).PerformClick())
+            Next
+        Catch ex As InvalidOperationException
+        Finally
+            Monitor.Exit(Answers)
+        End Try
+    End Sub
+
+    ''' <summary>Starts the program as it starts itself: the splash, then the main window once it has faded in.</summary>
+    Function Start() As GUI
+        MyProject.Forms.Init.Show()
+        Dim gui = MyProject.Forms.GUI
+        Pump(Function() gui.Visible AndAlso Not gui.styOpacitySrt.Enabled)
+        Return gui
+    End Function
+
+    ''' <summary>Lets the UI thread's timers and messages run until done is True.</summary>
+    Sub Pump(ByVal done As Func(Of Boolean), Optional ByVal seconds As Integer = 30)
+        Dim deadline = Date.Now.AddSeconds(seconds)
+        Do Until done()
+            If Date.Now > deadline Then Throw New TimeoutException("Waited " & seconds & " s in vain; message boxes seen: " & String.Join(" | ", Shown))
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Loop
+    End Sub
+
+    ''' <summary>Raises one of a control's protected On... methods, as a click or a mouse move does.</summary>
+    Sub Raise(ByVal control As Control, ByVal method As String, ByVal e As EventArgs)
+        GetType(Control).GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {e})
+    End Sub
+
+End Module
