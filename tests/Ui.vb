@@ -6,7 +6,7 @@ Imports Blade_Runner_NGI.My
 
 ''' <summary>
 ''' Runs a test's steps on a thread of its own, which is the program's UI thread for that test and
-''' has its own default forms, and answers the message boxes that the steps raise.
+''' has its own default forms, and answers the dialogs that the steps raise.
 ''' </summary>
 Friend Module Ui
 
@@ -43,9 +43,8 @@ Friend Module Ui
                              failure = ex
                          Finally
                              MyProject.Computer.Audio.Stop()
-                             For Each form In Application.OpenForms.Cast(Of Form).ToList()
-                                 If Not form.InvokeRequired Then form.Dispose()
-                             Next
+                             MyProject.Forms.Init = Nothing
+                             MyProject.Forms.GUI = Nothing
                              finished.Set()
                          End Try
                      End Sub)
@@ -54,7 +53,7 @@ Friend Module Ui
         If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
     End Sub
 
-    ''' <summary>The button (OK, Cancel, Yes, No) to click in a message box whose text starts with start; OK by default.</summary>
+    ''' <summary>The button (OK, Cancel, Yes, No) to click in a dialog whose text starts with start; OK by default.</summary>
     Sub Reply(ByVal start As String, ByVal button As String)
         SyncLock Shown
             Answers(start) = button
@@ -71,9 +70,10 @@ Friend Module Ui
         If Not Monitor.TryEnter(Answers) Then Return
         Try
             For Each form In Application.OpenForms.Cast(Of Form).ToList()
-                If form.GetType().Name <> "MessageBoxForm" OrElse Not form.Visible OrElse form.Tag IsNot Nothing Then Continue For
+                If Not form.Modal OrElse Not form.Visible OrElse form.Tag IsNot Nothing Then Continue For
                 form.Tag = "answered"
-                Dim text = CStr(form.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form))
+                Dim text = form.Text
+                If form.GetType().Name = "MessageBoxForm" Then text = CStr(form.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form))
                 Dim button = "OK"
                 SyncLock Shown
                     Shown.Add(text)
