@@ -14,8 +14,8 @@ Friend Module Drives
             Directory.Delete(folder, True)
         Next
         For Each file In {"BASE/BLADE.EXE", "BASE/CDFRAMES.DAT", "CD1/VQA1.VQA", "CD2/2.TLK", "CD3/3.TLK", "CD4/OUTTAKE4.MIX"}
-            If missing.Contains(file) Then Continue For
             Directory.CreateDirectory(Path.GetDirectoryName(Disc & "/" & file))
+            If missing.Contains(file) Then Continue For
             IO.File.WriteAllText(Disc & "/" & file, "disc " & file)
             IO.File.SetLastWriteTime(Disc & "/" & file, New Date(1997, 6, 1, 12, 0, 0))
         Next

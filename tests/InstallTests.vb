@@ -4,9 +4,8 @@ Imports Blade_Runner_NGI.My
 
 Public Class InstallTests
 
-    ''' <summary>Starts the program, picks a language and a target, waits for the disc and clicks Start.</summary>
-    Private Function StartInstall(ByVal folder As String, ByVal language As String) As GUI
-        Dim gui = Ui.Start()
+    ''' <summary>Picks a language and a target, waits for the disc and clicks Start.</summary>
+    Private Function StartInstall(ByVal gui As GUI, ByVal folder As String, ByVal language As String) As GUI
         gui.cbxLanguage.SelectedItem = language
         gui.txtZiel.Text = folder
         Ui.Pump(Function() gui.CDgefunden AndAlso gui.Quellverzeichnis = Drives.Disc)
@@ -19,8 +18,9 @@ Public Class InstallTests
         Drives.LayDisc()
         Dim folder = Drives.NewTarget()
         File.WriteAllText(folder & "/VQA1.VQA", "already there")
+        File.Delete(Shortcut)
         Ui.Run(Sub()
-                   Dim gui = StartInstall(folder, "Spanish")
+                   Dim gui = StartInstall(Ui.Start(), folder, "Spanish")
                    Ui.Pump(Function() Ui.Saw("Finished!") AndAlso Not gui.Wizard.IsBusy)
                    Assert.True(Ui.Saw("On www.oldgames-setup.example you can search for a file called 'HDFRAMES.DAT'."))
                    Assert.Equal("Finished!", gui.lblStatus.Text)
@@ -42,6 +42,83 @@ Public Class InstallTests
             Assert.True(IO.File.Exists(folder & "/" & file), file)
         Next
         Assert.False(File.Exists(folder & "/dgVoodoo.conf"))
+        Assert.False(File.Exists(Shortcut))
+    End Sub
+
+    Private ReadOnly Shortcut As String = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory) & "/Blade Runner.lnk"
+
+    <Fact>
+    Public Sub DesktopShortcutWhenTicked()
+        Drives.LayDisc()
+        Dim folder = Drives.NewTarget()
+        File.Delete(Shortcut)
+        Ui.Run(Sub()
+                   Dim gui = Ui.Start()
+                   gui.lblDesktop.Checked = True
+                   StartInstall(gui, folder, "German")
+                   Ui.Pump(Function() Ui.Saw("Finished!") AndAlso Not gui.Wizard.IsBusy)
+               End Sub)
+        Assert.Contains("TargetPath=" & folder & "\BLADE.EXE", File.ReadAllLines(Shortcut))
+    End Sub
+
+    <Fact>
+    Public Sub StartChecksTheDriveTheDiscAndTheFolder()
+        Drives.LayDisc("BASE/BLADE.EXE")
+        Ui.Run(Sub()
+                   Dim gui = Ui.Start()
+                   gui.btnStart.PerformClick()
+                   Assert.True(Ui.Saw("The target directory cannot be accessed."))
+                   gui.txtZiel.Text = Drives.Target & "/Blade Runner"
+                   Ui.Pump(Function() gui.CDgefunden)
+                   gui.btnStart.PerformClick()
+                   Assert.True(Ui.Saw("The Blade Runner installation disc couldn't be found."))
+                   Drives.LayDisc()
+                   gui.txtZiel.Text = Drives.Target & "/Windows/Blade Runner"
+                   Ui.Pump(Function() gui.Quellverzeichnis = Drives.Disc)
+                   gui.btnStart.PerformClick()
+                   Assert.True(Ui.Saw("You selected an invalid installation directory which is probably system related."))
+                   Assert.False(gui.Wizard.IsBusy)
+               End Sub)
+        Assert.False(Directory.Exists(Drives.Target & "/Windows"))
+    End Sub
+
+    <Fact>
+    Public Sub MissingDiscIsAskedForUntilItAppears()
+        Drives.LayDisc("CD2/2.TLK")
+        Dim folder = Drives.NewTarget()
+        Ui.Run(Sub()
+                   Dim gui = StartInstall(Ui.Start(), folder, "German")
+                   Ui.Pump(Function() Ui.Shown.Where(Function(text) text = "Please insert Disc 2.").Count() >= 2)
+                   File.WriteAllText(Drives.Disc & "/CD2/2.TLK", "disc 2")
+                   Ui.Pump(Function() Ui.Saw("Finished!") AndAlso Not gui.Wizard.IsBusy)
+               End Sub)
+        Assert.Equal("disc 2", File.ReadAllText(folder & "/2.TLK"))
+    End Sub
+
+    <Fact>
+    Public Sub CancelAtADiscPromptStopsCopying()
+        Drives.LayDisc("CD3/3.TLK")
+        Dim folder = Drives.NewTarget()
+        Ui.Run(Sub()
+                   Ui.Reply("Please insert Disc 3.", "Cancel")
+                   Dim gui = StartInstall(Ui.Start(), folder, "German")
+                   Ui.Pump(Function() Ui.Saw("Copying has been cancelled."))
+                   Ui.Reply("Please insert Disc 3.", "OK")
+                   File.WriteAllText(Drives.Disc & "/CD3/3.TLK", "disc 3")
+                   Ui.Pump(Function() Not gui.Wizard.IsBusy)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FailedPatchEndsWithTheError()
+        Drives.LayDisc()
+        Dim folder = Drives.NewTarget()
+        File.WriteAllText(folder & "/HDFRAMES.DAT", "from an earlier install")
+        Ui.Run(Sub()
+                   Dim gui = StartInstall(Ui.Start(), folder, "German")
+                   Ui.Pump(Function() Ui.Saw("An error occurred during the installation process: ") AndAlso Not gui.Wizard.IsBusy)
+               End Sub)
+        Assert.False(File.Exists(folder & "/BLADE.INI"))
     End Sub
 
 End Class
