@@ -10,6 +10,9 @@ Friend Module Drives
 
     ''' <summary>Lays the four discs' folders on the disc drive, leaving out the marker files named in missing.</summary>
     Sub LayDisc(ParamArray missing() As String)
+        ' An install that fails while copying leaves its disc file open until the stream is finalized.
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
         For Each folder In Directory.GetDirectories(Disc)
             Directory.Delete(folder, True)
         Next

@@ -16,4 +16,21 @@ Public Class StartTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub WithoutAdministratorRightsItSaysSoAndExits()
+        Dim folder = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName
+        For Each file In IO.Directory.GetFiles(AppDomain.CurrentDomain.BaseDirectory)
+            IO.File.Copy(file, IO.Path.Combine(folder, IO.Path.GetFileName(file)))
+        Next
+        Dim program = Process.Start("runuser", "-u nobody -- env HOME=/tmp mono " & folder & "/BladeRunnerNGI.exe")
+        Dim clickOk = Process.Start("sh", "-c ""eval $(xdotool search --sync --name '^Error$' getwindowgeometry --shell); xdotool mousemove $((X + WIDTH / 2)) $((Y + HEIGHT - 22)) click 1""")
+        Dim answered = clickOk.WaitForExit(30000)
+        Dim exited = program.WaitForExit(30000)
+        Process.Start("pkill", "-u nobody -f BladeRunnerNGI").WaitForExit()
+        IO.Directory.Delete(folder, True)
+        Assert.True(answered, "no window ""Error"" came up")
+        Assert.True(exited)
+        Assert.Equal(0, program.ExitCode)
+    End Sub
+
 End Class

@@ -66,28 +66,38 @@ Friend Module Ui
         End SyncLock
     End Function
 
+    Private ReadOnly Answered As New HashSet(Of Form)
+
     Private Sub Answer(ByVal state As Object)
-        If Not Monitor.TryEnter(Answers) Then Return
+        If Not Monitor.TryEnter(Answered) Then Return
         Try
             For Each form In Application.OpenForms.Cast(Of Form).ToList()
-                If Not form.Modal OrElse Not form.Visible OrElse form.Tag IsNot Nothing Then Continue For
-                form.Tag = "answered"
+                If Not form.Modal OrElse Not form.Visible OrElse Answered.Contains(form) Then Continue For
                 Dim text = form.Text
                 If form.GetType().Name = "MessageBoxForm" Then text = CStr(form.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form))
                 Dim button = "OK"
                 SyncLock Shown
-                    Shown.Add(text)
                     For Each pair In Answers
                         If text.StartsWith(pair.Key) Then button = pair.Value
                     Next
                 End SyncLock
-                form.BeginInvoke(Sub() form.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = button).PerformClick())
+                If CBool(form.Invoke(Function() Click(form, text, button))) Then Answered.Add(form)
             Next
         Catch ex As InvalidOperationException
         Finally
-            Monitor.Exit(Answers)
+            Monitor.Exit(Answered)
         End Try
     End Sub
+
+    Private Function Click(ByVal form As Form, ByVal text As String, ByVal name As String) As Boolean
+        Dim button = form.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = name)
+        If button Is Nothing OrElse Not button.CanSelect Then Return False
+        SyncLock Shown
+            Shown.Add(text)
+        End SyncLock
+        button.PerformClick()
+        Return True
+    End Function
 
     ''' <summary>Starts the program as it starts itself: the splash, then the main window once it has faded in.</summary>
     Function Start() As GUI
