@@ -10,14 +10,9 @@ Friend Module Drives
 
     ''' <summary>Lays the four discs' folders on the disc drive, leaving out the marker files named in missing.</summary>
     Sub LayDisc(ParamArray missing() As String)
-        ' An install that fails while copying leaves its disc file open until the stream is finalized.
-        GC.Collect()
-        GC.WaitForPendingFinalizers()
-        For Each folder In Directory.GetDirectories(Disc)
-            Directory.Delete(folder, True)
-        Next
         For Each file In {"BASE/BLADE.EXE", "BASE/CDFRAMES.DAT", "CD1/VQA1.VQA", "CD2/2.TLK", "CD3/3.TLK", "CD4/OUTTAKE4.MIX"}
             Directory.CreateDirectory(Path.GetDirectoryName(Disc & "/" & file))
+            IO.File.Delete(Disc & "/" & file)
             If missing.Contains(file) Then Continue For
             IO.File.WriteAllText(Disc & "/" & file, "disc " & file)
             IO.File.SetLastWriteTime(Disc & "/" & file, New Date(1997, 6, 1, 12, 0, 0))

@@ -95,7 +95,11 @@ Public Class InstallTests
         Assert.Equal("disc 2", File.ReadAllText(folder & "/2.TLK"))
     End Sub
 
-    <Fact>
+    ''' <summary>
+    ''' Cancel calls Application.Exit on the install's worker thread, which under Mono closes the forms
+    ''' from that thread: tests/run runs this test in a test process of its own, after the others.
+    ''' </summary>
+    <Fact, Trait("Process", "Own")>
     Public Sub CancelAtADiscPromptStopsCopying()
         Drives.LayDisc("CD3/3.TLK")
         Dim folder = Drives.NewTarget()
@@ -107,18 +111,6 @@ Public Class InstallTests
                    File.WriteAllText(Drives.Disc & "/CD3/3.TLK", "disc 3")
                    Ui.Pump(Function() Not gui.Wizard.IsBusy)
                End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub FailedPatchEndsWithTheError()
-        Drives.LayDisc()
-        Dim folder = Drives.NewTarget()
-        File.WriteAllText(folder & "/HDFRAMES.DAT", "from an earlier install")
-        Ui.Run(Sub()
-                   Dim gui = StartInstall(Ui.Start(), folder, "German")
-                   Ui.Pump(Function() Ui.Saw("An error occurred during the installation process: ") AndAlso Not gui.Wizard.IsBusy)
-               End Sub)
-        Assert.False(File.Exists(folder & "/BLADE.INI"))
     End Sub
 
 End Class

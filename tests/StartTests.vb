@@ -26,11 +26,14 @@ Public Class StartTests
         Dim clickOk = Process.Start("sh", "-c ""eval $(xdotool search --sync --name '^Error$' getwindowgeometry --shell); xdotool mousemove $((X + WIDTH / 2)) $((Y + HEIGHT - 22)) click 1""")
         Dim answered = clickOk.WaitForExit(30000)
         Dim exited = program.WaitForExit(30000)
+        Dim others = Process.Start("pgrep", "-u nobody -f BladeRunnerNGI")
+        others.WaitForExit()
         Process.Start("pkill", "-u nobody -f BladeRunnerNGI").WaitForExit()
         IO.Directory.Delete(folder, True)
         Assert.True(answered, "no window ""Error"" came up")
         Assert.True(exited)
         Assert.Equal(0, program.ExitCode)
+        Assert.Equal(1, others.ExitCode)
     End Sub
 
 End Class

@@ -15,6 +15,7 @@ Friend Module Ui
 
     Private ReadOnly Work As New Concurrent.BlockingCollection(Of Action)
     Private UiThread As Thread
+    Private Watcher As Timer
 
     ''' <summary>
     ''' Runs body on the one UI thread that every test shares (Mono posts a BackgroundWorker's
@@ -22,6 +23,7 @@ Friend Module Ui
     ''' </summary>
     Sub Run(ByVal body As Action)
         If UiThread Is Nothing Then
+            Watcher = New Timer(AddressOf Answer, Nothing, 100, 100)
             UiThread = New Thread(Sub()
                                       For Each item In Work.GetConsumingEnumerable()
                                           item()
@@ -35,17 +37,22 @@ Friend Module Ui
             Answers.Clear()
         End SyncLock
         Dim failure As Exception = Nothing
-        Using finished As New ManualResetEventSlim(), watcher As New Timer(AddressOf Answer, Nothing, 100, 100)
+        Using finished As New ManualResetEventSlim()
             Work.Add(Sub()
                          Try
                              body()
                          Catch ex As Exception
                              failure = ex
                          Finally
-                             MyProject.Computer.Audio.Stop()
-                             MyProject.Forms.Init = Nothing
-                             MyProject.Forms.GUI = Nothing
-                             finished.Set()
+                             Try
+                                 ' A failed test lets its install finish, so that no dialog of it outlives the test.
+                                 If failure IsNot Nothing Then Pump(Function() Not MyProject.Forms.GUI.Wizard.IsBusy)
+                                 MyProject.Computer.Audio.Stop()
+                                 MyProject.Forms.Init = Nothing
+                                 MyProject.Forms.GUI = Nothing
+                             Finally
+                                 finished.Set()
+                             End Try
                          End Try
                      End Sub)
             finished.Wait()
@@ -83,7 +90,8 @@ Friend Module Ui
                 End SyncLock
                 If CBool(form.Invoke(Function() Click(form, text, button))) Then Answered.Add(form)
             Next
-        Catch ex As InvalidOperationException
+        Catch ex As Exception
+            ' A dialog that closes or changes while it is looked at is looked at again on the next tick.
         Finally
             Monitor.Exit(Answered)
         End Try
