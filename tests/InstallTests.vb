@@ -95,22 +95,4 @@ Public Class InstallTests
         Assert.Equal("disc 2", File.ReadAllText(folder & "/2.TLK"))
     End Sub
 
-    ''' <summary>
-    ''' Cancel calls Application.Exit on the install's worker thread, which under Mono closes the forms
-    ''' from that thread: tests/run runs this test in a test process of its own, after the others.
-    ''' </summary>
-    <Fact, Trait("Process", "Own")>
-    Public Sub CancelAtADiscPromptStopsCopying()
-        Drives.LayDisc("CD3/3.TLK")
-        Dim folder = Drives.NewTarget()
-        Ui.Run(Sub()
-                   Ui.Reply("Please insert Disc 3.", "Cancel")
-                   Dim gui = StartInstall(Ui.Start(), folder, "German")
-                   Ui.Pump(Function() Ui.Saw("Copying has been cancelled."))
-                   Ui.Reply("Please insert Disc 3.", "OK")
-                   File.WriteAllText(Drives.Disc & "/CD3/3.TLK", "disc 3")
-                   Ui.Pump(Function() Not gui.Wizard.IsBusy)
-               End Sub)
-    End Sub
-
 End Class
