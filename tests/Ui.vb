@@ -5,8 +5,8 @@ Imports Blade_Runner_NGI.My
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' Runs a test's steps on a thread of its own, which is the program's UI thread for that test and
-''' has its own default forms, and answers the dialogs that the steps raise.
+''' Runs a test's steps on the program's UI thread, which all tests share, and answers the dialogs
+''' that the steps raise.
 ''' </summary>
 Friend Module Ui
 
@@ -50,6 +50,7 @@ Friend Module Ui
                                  MyProject.Computer.Audio.Stop()
                                  MyProject.Forms.Init = Nothing
                                  MyProject.Forms.GUI = Nothing
+                             Catch ex As TimeoutException
                              Finally
                                  finished.Set()
                              End Try
