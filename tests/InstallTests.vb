@@ -88,7 +88,7 @@ Public Class InstallTests
         Dim folder = Drives.NewTarget()
         Ui.Run(Sub()
                    Dim gui = StartInstall(Ui.Start(), folder, "German")
-                   Ui.Pump(Function() Ui.Shown.Where(Function(text) text = "Please insert Disc 2.").Count() >= 2)
+                   Ui.Pump(Function() Ui.Times("Please insert Disc 2.") >= 2)
                    File.WriteAllText(Drives.Disc & "/CD2/2.TLK", "disc 2")
                    Ui.Pump(Function() Ui.Saw("Finished!") AndAlso Not gui.Wizard.IsBusy)
                End Sub)

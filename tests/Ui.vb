@@ -11,7 +11,7 @@ Imports Blade_Runner_NGI.My
 Friend Module Ui
 
     Private ReadOnly Answers As New Dictionary(Of String, String)
-    Public ReadOnly Shown As New List(Of String)
+    Private ReadOnly Shown As New List(Of String)
 
     Private ReadOnly Work As New Concurrent.BlockingCollection(Of Action)
     Private UiThread As Thread
@@ -69,8 +69,13 @@ Friend Module Ui
     End Sub
 
     Function Saw(ByVal start As String) As Boolean
+        Return Times(start) > 0
+    End Function
+
+    ''' <summary>How many of the dialogs answered so far had a text that starts with start.</summary>
+    Function Times(ByVal start As String) As Integer
         SyncLock Shown
-            Return Shown.Any(Function(text) text.StartsWith(start))
+            Return Shown.Where(Function(text) text.StartsWith(start)).Count()
         End SyncLock
     End Function
 
@@ -120,7 +125,11 @@ Friend Module Ui
     Sub Pump(ByVal done As Func(Of Boolean), Optional ByVal seconds As Integer = 30)
         Dim deadline = Date.Now.AddSeconds(seconds)
         Do Until done()
-            If Date.Now > deadline Then Throw New TimeoutException("Waited " & seconds & " s in vain; message boxes seen: " & String.Join(" | ", Shown))
+            If Date.Now > deadline Then
+                SyncLock Shown
+                    Throw New TimeoutException("Waited " & seconds & " s in vain; message boxes seen: " & String.Join(" | ", Shown))
+                End SyncLock
+            End If
             Application.DoEvents()
             Thread.Sleep(10)
         Loop
