@@ -27,8 +27,10 @@ Public Class Init
     Private Sub Thread_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles Thread.DoWork
 
         My.Computer.Audio.Play(My.Resources.sndSplsh, AudioPlayMode.Background)
-        GUI.Refresh()
-        Me.DoubleBuffered = True
+        Me.Invoke(Sub()
+                      GUI.Refresh()
+                      Me.DoubleBuffered = True
+                  End Sub)
 
         ' Keeps the splash visible for about two seconds before GUI is shown.
         System.Threading.Thread.Sleep(2000)

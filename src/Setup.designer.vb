@@ -3,16 +3,24 @@ Imports Microsoft.Win32
 
 Module Setup
     Public Sub Zeichnen()
-        GUI.CreateGraphics().DrawImage(My.Resources.SCRN01, 200, 150, 594, 201)
+        Using Grafik = GUI.CreateGraphics()
+            Grafik.DrawImage(My.Resources.SCRN01, 200, 150, 594, 201)
+        End Using
     End Sub
     Public Sub Zeichnen2()
-        GUI.CreateGraphics().DrawImage(My.Resources.SCRN02, 200, 150, 594, 201)
+        Using Grafik = GUI.CreateGraphics()
+            Grafik.DrawImage(My.Resources.SCRN02, 200, 150, 594, 201)
+        End Using
     End Sub
     Public Sub Zeichnen3()
-        GUI.CreateGraphics().DrawImage(My.Resources.SCRN03, 200, 150, 594, 201)
+        Using Grafik = GUI.CreateGraphics()
+            Grafik.DrawImage(My.Resources.SCRN03, 200, 150, 594, 201)
+        End Using
     End Sub
     Public Sub Zeichnen4()
-        GUI.CreateGraphics().DrawImage(My.Resources.SCRN04, 200, 150, 594, 201)
+        Using Grafik = GUI.CreateGraphics()
+            Grafik.DrawImage(My.Resources.SCRN04, 200, 150, 594, 201)
+        End Using
     End Sub
 
     Public Sub Start()

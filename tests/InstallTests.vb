@@ -29,6 +29,9 @@ Public Class InstallTests
                    Assert.True(gui.HasFinished)
                    Assert.Equal(Resx.BLADE_SPA, File.ReadAllBytes(folder & "/BLADE.INI"))
                    Assert.Equal(Resx.BLADEEXE, File.ReadAllBytes(folder & "/BLADE.EXE"))
+                   ' The disc pictures are drawn on the main window itself, not on a hidden one of the worker's.
+                   Dim windows = Process.Start(New ProcessStartInfo("xdotool", "search --name ^" & gui.Text & "$") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                   Assert.Equal(1, windows.StandardOutput.ReadToEnd().Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length)
                End Sub)
         Assert.Equal("already there", File.ReadAllText(folder & "/VQA1.VQA"))
         For Each file In {"2.TLK", "3.TLK", "OUTTAKE4.MIX"}
