@@ -34,7 +34,7 @@ Partial Class GUI
         Me.FreierSpei = New System.Windows.Forms.Timer(Me.components)
         Me.Ordner = New System.Windows.Forms.FolderBrowserDialog()
         Me.lblTarget = New System.Windows.Forms.Label()
-        Me.lblDesktop = New System.Windows.Forms.CheckBox()
+        Me.chkDesktop = New System.Windows.Forms.CheckBox()
         Me.lblText = New System.Windows.Forms.Label()
         Me.lblWelcome = New System.Windows.Forms.Label()
         Me.lblInfo = New System.Windows.Forms.Label()
@@ -125,18 +125,18 @@ Partial Class GUI
         Me.lblTarget.TabIndex = 46
         Me.lblTarget.Text = "Install path"
         '
-        'lblDesktop
+        'chkDesktop
         '
-        Me.lblDesktop.AutoSize = True
-        Me.lblDesktop.BackColor = System.Drawing.Color.Transparent
-        Me.lblDesktop.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblDesktop.ForeColor = System.Drawing.Color.White
-        Me.lblDesktop.Location = New System.Drawing.Point(582, 253)
-        Me.lblDesktop.Name = "lblDesktop"
-        Me.lblDesktop.Size = New System.Drawing.Size(164, 19)
-        Me.lblDesktop.TabIndex = 51
-        Me.lblDesktop.Text = "Create a desktop shortcut"
-        Me.lblDesktop.UseVisualStyleBackColor = False
+        Me.chkDesktop.AutoSize = True
+        Me.chkDesktop.BackColor = System.Drawing.Color.Transparent
+        Me.chkDesktop.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.chkDesktop.ForeColor = System.Drawing.Color.White
+        Me.chkDesktop.Location = New System.Drawing.Point(582, 253)
+        Me.chkDesktop.Name = "chkDesktop"
+        Me.chkDesktop.Size = New System.Drawing.Size(164, 19)
+        Me.chkDesktop.TabIndex = 51
+        Me.chkDesktop.Text = "Create a desktop shortcut"
+        Me.chkDesktop.UseVisualStyleBackColor = False
         '
         'lblText
         '
@@ -335,7 +335,7 @@ Partial Class GUI
         Me.Controls.Add(Me.chkPatch)
         Me.Controls.Add(Me.chkNGLIDE)
         Me.Controls.Add(Me.ProgressBar1)
-        Me.Controls.Add(Me.lblDesktop)
+        Me.Controls.Add(Me.chkDesktop)
         Me.Controls.Add(Me.lblText)
         Me.Controls.Add(Me.lblWelcome)
         Me.Controls.Add(Me.lblInfo)
@@ -383,7 +383,7 @@ Partial Class GUI
     Friend WithEvents imgOrdner As System.Windows.Forms.PictureBox
     Friend WithEvents Ordner As System.Windows.Forms.FolderBrowserDialog
     Friend WithEvents lblTarget As System.Windows.Forms.Label
-    Friend WithEvents lblDesktop As System.Windows.Forms.CheckBox
+    Friend WithEvents chkDesktop As System.Windows.Forms.CheckBox
     Friend WithEvents lblText As System.Windows.Forms.Label
     Friend WithEvents lblWelcome As System.Windows.Forms.Label
     Friend WithEvents lblInfo As System.Windows.Forms.Label

@@ -41,7 +41,7 @@ Module Setup
                     GUI.Controls.Remove(GUI.lblInfo)
                     GUI.Controls.Remove(GUI.lblTarget)
                     GUI.Controls.Remove(GUI.lblSpeicher)
-                    GUI.Controls.Remove(GUI.lblDesktop)
+                    GUI.Controls.Remove(GUI.chkDesktop)
                     GUI.Controls.Remove(GUI.chkNGLIDE)
                     GUI.Controls.Remove(GUI.imgOrdner)
                     GUI.Controls.Remove(GUI.imgDisc)

@@ -57,7 +57,7 @@ Public Class InstallTests
         File.Delete(Shortcut)
         Ui.Run(Sub()
                    Dim gui = Ui.Start()
-                   gui.lblDesktop.Checked = True
+                   gui.chkDesktop.Checked = True
                    StartInstall(gui, folder, "German")
                    Ui.Pump(Function() Ui.Saw("Finished!") AndAlso Not gui.Wizard.IsBusy)
                End Sub)
